@@ -169,7 +169,9 @@ Public Class Settings
                     trekantData(6, 1) = trekantData(6, 0)
                 End If
                 good = True
-                ' good is set before hiding so the caller can tell OK from Cancel.
+                ' good is set before hiding so the caller can tell OK from Cancel. The dialog
+                ' result ends ShowDialog as well: under Mono a plain Hide leaves the owner disabled.
+                Me.DialogResult = DialogResult.OK
                 Me.Hide()
             End If
         Else
@@ -374,6 +376,25 @@ Public Class Settings
         printResults()
     End Sub
     ''' <summary>
+    ''' Two angles and the side opposite the first. V3 comes from the 180 degree sum, and the law
+    ''' of sines gives the other two sides.
+    ''' </summary>
+    Private Sub tovinkler(ByVal V1 As Double, ByVal V2 As Double, ByRef V3 As Double, ByVal s1 As Double, ByRef s2 As Double, ByRef s3 As Double)
+        V3 = angles(V1, V2)
+        s2 = sinSi(s1, V2, V1)
+        s3 = sinSi(s1, V3, V1)
+        printResults()
+    End Sub
+    ''' <summary>
+    ''' Two angles and the side between them, which is s3, opposite the third angle V3.
+    ''' </summary>
+    Private Sub enside(ByVal V1 As Double, ByVal V2 As Double, ByRef V3 As Double, ByRef s1 As Double, ByRef s2 As Double, ByVal s3 As Double)
+        V3 = angles(V1, V2)
+        s1 = sinSi(s3, V1, V3)
+        s2 = sinSi(s3, V2, V3)
+        printResults()
+    End Sub
+    ''' <summary>
     ''' Sides where one equals the sum of the other two would give a flat triangle, so they are
     ''' rejected.
     ''' </summary>
@@ -484,6 +505,7 @@ Public Class Settings
     Private Sub Button3_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         ' Cancel clears good, so the caller ignores the dialog's values.
         good = False
+        Me.DialogResult = DialogResult.Cancel
         Me.Hide()
     End Sub
 
