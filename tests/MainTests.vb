@@ -1,4 +1,6 @@
+Imports System.Diagnostics
 Imports System.Drawing
+Imports System.IO
 
 Public Class MainTests
 
@@ -16,5 +18,34 @@ Public Class MainTests
         Assert.InRange(paints, 0, 2)
         main.ExitToolStripMenuItem.PerformClick()
         Assert.True(main.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub DocumentationStartsIExploreWithThePagesFullPath()
+        ' IExplore is replaced by a script that records the page it is given.
+        Dim folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+        Dim record As String = Path.Combine(folder, "page")
+        Directory.CreateDirectory(folder)
+        File.WriteAllText(Path.Combine(folder, "IExplore"), "#!/bin/sh" & vbLf & "printf '%s' ""$1"" > '" & record & "'" & vbLf)
+        Process.Start("chmod", "+x " & Path.Combine(folder, "IExplore")).WaitForExit()
+        Dim oldPath As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", folder & ":" & oldPath)
+        Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
+        Try
+            Assert.Empty(answering(Sub() Forms.Main.ContentsToolStripMenuItem.PerformClick()))
+            Dim watch As Stopwatch = Stopwatch.StartNew()
+            While Not File.Exists(record) And watch.ElapsedMilliseconds < 5000
+                pump(100)
+            End While
+            pump(200)
+            Assert.Equal(Path.GetFullPath("Documentation/Documentation.html"), File.ReadAllText(record).Replace("\", "/"))
+
+            ' Where IExplore can't be started, the handler says so.
+            Environment.SetEnvironmentVariable("PATH", "/nonexistent")
+            Assert.Equal({"Error"}, answering(Sub() Forms.Main.ContentsToolStripMenuItem.PerformClick(), Sub(f) f.Close()))
+        Finally
+            Environment.SetEnvironmentVariable("PATH", oldPath)
+            Forms.Main.Close()
+        End Try
     End Sub
 End Class
