@@ -46,6 +46,7 @@ Public Class MainTests
         Finally
             Environment.SetEnvironmentVariable("PATH", oldPath)
             Forms.Main.Close()
+            Directory.Delete(folder, True)
         End Try
     End Sub
 End Class
