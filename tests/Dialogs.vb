@@ -1,5 +1,6 @@
 Imports System.Diagnostics
 Imports System.Drawing
+Imports System.Reflection
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
@@ -54,16 +55,69 @@ Friend Module Dialogs
     End Function
 
     ''' <summary>
+    ''' Raises a control's event through its protected On method, as Windows Forms does for input.
+    ''' </summary>
+    Friend Sub raise(ByVal control As Control, ByVal onEvent As String, ByVal e As EventArgs)
+        control.GetType().GetMethod(onEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {e})
+    End Sub
+
+    ''' <summary>
+    ''' Types into the Settings form's fields a, b, c, A, B, C as a user does, key by key.
+    ''' </summary>
+    Friend Sub type(ByVal ParamArray values() As String)
+        Dim settings As Geometry_Drawer.Settings = Forms.Settings
+        Dim fields() As TextBox = {settings.sa, settings.sb, settings.sc, settings.aa, settings.ba, settings.ca}
+        For i As Integer = 0 To values.Length - 1
+            If values(i) <> "" Then
+                fields(i).Text = values(i)
+                raise(fields(i), "OnKeyUp", New KeyEventArgs(Keys.D0))
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Opens Triangle > Settings, types the values and presses Ok; a message is closed, and
+    ''' Settings, if still open, is cancelled. Returns the windows' titles.
+    ''' </summary>
+    Friend Function settingsOk(ByVal main As Geometry_Drawer.Main, ByVal ParamArray values() As String) As List(Of String)
+        Return answering(Sub() main.OptionsToolStripMenuItem.PerformClick(),
+                         Sub(f)
+                             type(values)
+                             Forms.Settings.Button1.PerformClick()
+                         End Sub,
+                         Sub(f) f.Close(),
+                         Sub(f) Forms.Settings.Button3.PerformClick())
+    End Function
+
+    ''' <summary>
+    ''' Shows Main with the 3-4-5 triangle drawn.
+    ''' </summary>
+    Friend Function drawn() As Geometry_Drawer.Main
+        Dim main As Geometry_Drawer.Main = Forms.Main
+        main.Show()
+        settingsOk(main, "3", "4", "5")
+        pump(200)
+        Return main
+    End Function
+
+    ''' <summary>
+    ''' The drawing's pixels, row by row, as ARGB values.
+    ''' </summary>
+    Friend Function pixels(ByVal image As Image) As Integer()
+        Dim bit As Bitmap = CType(image, Bitmap)
+        Dim all(bit.Width * bit.Height - 1) As Integer
+        For y As Integer = 0 To bit.Height - 1
+            For x As Integer = 0 To bit.Width - 1
+                all(y * bit.Width + x) = bit.GetPixel(x, y).ToArgb()
+            Next
+        Next
+        Return all
+    End Function
+
+    ''' <summary>
     ''' The number of pixels in the drawing that are not the background's white.
     ''' </summary>
     Friend Function ink(ByVal image As Image) As Integer
-        Dim bit As Bitmap = CType(image, Bitmap)
-        Dim count As Integer = 0
-        For x As Integer = 0 To bit.Width - 1
-            For y As Integer = 0 To bit.Height - 1
-                If bit.GetPixel(x, y).ToArgb() <> Color.White.ToArgb() Then count += 1
-            Next
-        Next
-        Return count
+        Return pixels(image).Count(Function(p) p <> Color.White.ToArgb())
     End Function
 End Module

@@ -1,31 +1,6 @@
-Imports System.Reflection
+Imports System.Drawing
 
 Public Class SettingsTests
-
-    ''' <summary>
-    ''' Types into the Settings form's fields a, b, c, A, B, C as a user does, key by key.
-    ''' </summary>
-    Private Sub type(ByVal ParamArray values() As String)
-        Dim settings As Geometry_Drawer.Settings = Forms.Settings
-        Dim fields() As TextBox = {settings.sa, settings.sb, settings.sc, settings.aa, settings.ba, settings.ca}
-        Dim onKeyUp As MethodInfo = GetType(Control).GetMethod("OnKeyUp", BindingFlags.NonPublic Or BindingFlags.Instance)
-        For i As Integer = 0 To values.Length - 1
-            If values(i) <> "" Then
-                fields(i).Text = values(i)
-                onKeyUp.Invoke(fields(i), {New KeyEventArgs(Keys.D0)})
-            End If
-        Next
-    End Sub
-
-    Private Function settingsOk(ByVal main As Geometry_Drawer.Main, ByVal ParamArray values() As String) As List(Of String)
-        Return answering(Sub() main.OptionsToolStripMenuItem.PerformClick(),
-                         Sub(f)
-                             type(values)
-                             Forms.Settings.Button1.PerformClick()
-                         End Sub,
-                         Sub(f) f.Close(),
-                         Sub(f) Forms.Settings.Button3.PerformClick())
-    End Function
 
     <Fact>
     Public Sub OkSolvesTheTriangleAndMainDrawsAndReportsIt()
@@ -34,6 +9,13 @@ Public Class SettingsTests
         pump(300)
         Assert.Equal(0, ink(main.PictureBox1.Image))
         Try
+            ' Before any triangle, Information says there is none.
+            Forms.Info.Hide()
+            main.TriangleInfoToolStripMenuItem.PerformClick()
+            Assert.True(Forms.Info.Visible)
+            Assert.Contains("There is no triangle", Forms.Info.TextBox1.Text)
+            Assert.DoesNotContain("Sides:", Forms.Info.TextBox1.Text)
+
             Assert.Equal({"Settings"}, settingsOk(main, "3", "4", "5"))
             pump(300)
             Assert.True(main.Enabled)
@@ -86,6 +68,51 @@ Public Class SettingsTests
             Assert.Equal(6.0, main.area, 9)
             Assert.Equal(drawn, ink(main.PictureBox1.Image))
         Finally
+            main.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Answers a colour dialog by picking one of its colours, counted from the top left, and Ok.
+    ''' </summary>
+    Private Function pick(ByVal index As Integer) As Action(Of Form)
+        Return Sub(f)
+                   Dim colours As Control = f.Controls.Cast(Of Control)().First(Function(c) c.GetType().Name = "BaseColorControl")
+                   raise(colours.Controls.Cast(Of Control)().OrderBy(Function(c) c.Top * 1000 + c.Left).ElementAt(index), "OnClick", EventArgs.Empty)
+                   f.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick()
+               End Sub
+    End Function
+
+    <Fact>
+    Public Sub VisualLettersAndColoursShowInTheNextDrawing()
+        Dim main As Geometry_Drawer.Main = Forms.Main
+        Dim settings As Geometry_Drawer.Settings = Forms.Settings
+        main.Show()
+        Try
+            Assert.Equal({"Settings", "Color", "Color", "Color"},
+                         answering(Sub() main.OptionsToolStripMenuItem.PerformClick(),
+                                   Sub(f)
+                                       type("3", "4", "5")
+                                       settings.la.Text = "WWWW"
+                                       settings.lb.Text = ""
+                                       settings.lc.Text = ""
+                                       raise(settings.cb, "OnClick", EventArgs.Empty)
+                                       raise(settings.cf, "OnClick", EventArgs.Empty)
+                                       raise(settings.ct, "OnClick", EventArgs.Empty)
+                                       settings.Button1.PerformClick()
+                                   End Sub, pick(0), pick(1), pick(2)))
+            pump(300)
+            Dim drawing As Bitmap = main.PictureBox1.Image
+            Dim all() As Integer = pixels(drawing)
+            Assert.Equal(3, {Color.White, settings.cb.BackColor, settings.cf.BackColor, settings.ct.BackColor}.Select(Function(c) c.ToArgb()).Distinct().Count() - 1)
+            Assert.Equal(settings.cb.BackColor.ToArgb(), all(0))
+            Assert.Contains(settings.cf.BackColor.ToArgb(), all)
+            ' Only A's label is drawn: WWWW, from left of corner A to about x = 66.
+            Dim letters = Enumerable.Range(0, all.Length).Where(Function(i) all(i) = settings.ct.BackColor.ToArgb())
+            Assert.NotEmpty(letters)
+            Assert.InRange(letters.Max(Function(i) i Mod drawing.Width), 50, 80)
+        Finally
+            raise(settings.Button2, "OnClick", EventArgs.Empty)
             main.Close()
         End Try
     End Sub
