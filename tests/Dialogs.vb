@@ -121,3 +121,14 @@ Friend Module Dialogs
         Return pixels(image).Count(Function(p) p <> Color.White.ToArgb())
     End Function
 End Module
+
+''' <summary>
+''' Closes Main after each test of the class, as xunit disposes it.
+''' </summary>
+Public MustInherit Class ClosesMain
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Forms.Main.Close()
+    End Sub
+End Class

@@ -1,11 +1,7 @@
 Imports System.Drawing
 
 Public Class EditTests
-    Implements IDisposable
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Forms.Main.Close()
-    End Sub
+    Inherits ClosesMain
 
     ''' <summary>
     ''' Clicks a menu item, repaints Main and returns the drawing's pixels.

@@ -3,6 +3,7 @@ Imports System.Drawing
 Imports System.IO
 
 Public Class MainTests
+    Inherits ClosesMain
 
     <Fact>
     Public Sub StartShowsTheWindowPaintsTheDrawingAndKeepsAnswering()
@@ -45,7 +46,6 @@ Public Class MainTests
             Assert.Equal({"Error"}, answering(Sub() Forms.Main.ContentsToolStripMenuItem.PerformClick(), Sub(f) f.Close()))
         Finally
             Environment.SetEnvironmentVariable("PATH", oldPath)
-            Forms.Main.Close()
             Directory.Delete(folder, True)
         End Try
     End Sub
@@ -53,27 +53,23 @@ Public Class MainTests
     <Fact>
     Public Sub ToClipboardPutsTheDrawingOnTheClipboard()
         Dim main As Geometry_Drawer.Main = drawn()
-        Try
-            Clipboard.SetText("old")
-            main.ToolStripMenuItem1.PerformClick()
-            Assert.True(Clipboard.ContainsImage())
-            Assert.False(Clipboard.ContainsText())
+        Clipboard.SetText("old")
+        main.ToolStripMenuItem1.PerformClick()
+        Assert.True(Clipboard.ContainsImage())
+        Assert.False(Clipboard.ContainsText())
 
-            ' Mono can't read its own image back, so another program reads it: Mono offers the
-            ' image serialized as "BITMAP".
-            Dim xclip As Process = Process.Start(New ProcessStartInfo("xclip", "-selection clipboard -t BITMAP -o") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-            Dim bytes As New MemoryStream()
-            Dim copy As Threading.Tasks.Task = xclip.StandardOutput.BaseStream.CopyToAsync(bytes)
-            While Not copy.Wait(50)
-                pump(50)
-            End While
-            bytes.Position = 0
-            Dim copied As Bitmap = New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Deserialize(bytes)
-            Assert.Equal(main.PictureBox1.Image.Size, copied.Size)
-            Assert.Equal(pixels(main.PictureBox1.Image), pixels(copied))
-        Finally
-            main.Close()
-        End Try
+        ' Mono can't read its own image back, so another program reads it: Mono offers the
+        ' image serialized as "BITMAP".
+        Dim xclip As Process = Process.Start(New ProcessStartInfo("xclip", "-selection clipboard -t BITMAP -o") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim bytes As New MemoryStream()
+        Dim copy As Threading.Tasks.Task = xclip.StandardOutput.BaseStream.CopyToAsync(bytes)
+        While Not copy.Wait(50)
+            pump(50)
+        End While
+        bytes.Position = 0
+        Dim copied As Bitmap = New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Deserialize(bytes)
+        Assert.Equal(main.PictureBox1.Image.Size, copied.Size)
+        Assert.Equal(pixels(main.PictureBox1.Image), pixels(copied))
     End Sub
 
     <Fact>
@@ -99,7 +95,6 @@ Public Class MainTests
             Assert.Equal({"Save triangle as image"}, answering(Sub() main.SaveToolStripMenuItem.PerformClick(), press("Cancel")))
             Assert.Empty(Directory.GetFiles(folder))
         Finally
-            main.Close()
             Directory.Delete(folder, True)
         End Try
     End Sub
@@ -111,33 +106,25 @@ Public Class MainTests
         Dim parent As String = Process.GetCurrentProcess().Id.ToString()
         Dim child As Integer = 0
         main.Show()
-        Try
-            main.NewToolStripMenuItem.PerformClick()
-            Dim watch As Stopwatch = Stopwatch.StartNew()
-            While child = 0 And watch.ElapsedMilliseconds < 5000
-                For Each folder As String In Directory.GetDirectories("/proc").Where(Function(d) IsNumeric(Path.GetFileName(d)))
-                    Try
-                        If File.ReadAllText(folder & "/stat").Split(")"c).Last().Split(" "c)(2) = parent AndAlso
-                           File.ReadAllText(folder & "/cmdline").Contains(Application.ExecutablePath) Then child = CInt(Path.GetFileName(folder))
-                    Catch ex As IOException
-                    End Try
-                Next
-            End While
-            Assert.NotEqual(0, child)
-            Process.GetProcessById(child).Kill()
-        Finally
-            main.Close()
-        End Try
+        main.NewToolStripMenuItem.PerformClick()
+        Dim watch As Stopwatch = Stopwatch.StartNew()
+        While child = 0 And watch.ElapsedMilliseconds < 5000
+            For Each folder As String In Directory.GetDirectories("/proc").Where(Function(d) IsNumeric(Path.GetFileName(d)))
+                Try
+                    If File.ReadAllText(folder & "/stat").Split(")"c).Last().Split(" "c)(2) = parent AndAlso
+                       File.ReadAllText(folder & "/cmdline").Contains(Application.ExecutablePath) Then child = CInt(Path.GetFileName(folder))
+                Catch ex As IOException
+                End Try
+            Next
+        End While
+        Assert.NotEqual(0, child)
+        Process.GetProcessById(child).Kill()
     End Sub
 
     <Fact>
     Public Sub AboutOpensTheAboutBox()
         Dim main As Geometry_Drawer.Main = Forms.Main
         main.Show()
-        Try
-            Assert.Equal({"About Triangle Artist"}, answering(Sub() main.AboutToolStripMenuItem.PerformClick(), Sub(f) f.Close()))
-        Finally
-            main.Close()
-        End Try
+        Assert.Equal({"About Triangle Artist"}, answering(Sub() main.AboutToolStripMenuItem.PerformClick(), Sub(f) f.Close()))
     End Sub
 End Class

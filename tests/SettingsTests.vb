@@ -1,6 +1,7 @@
 Imports System.Drawing
 
 Public Class SettingsTests
+    Inherits ClosesMain
 
     <Fact>
     Public Sub OkSolvesTheTriangleAndMainDrawsAndReportsIt()
@@ -8,68 +9,53 @@ Public Class SettingsTests
         main.Show()
         pump(300)
         Assert.Equal(0, ink(main.PictureBox1.Image))
-        Try
-            ' Before any triangle, Information says there is none.
-            Forms.Info.Hide()
-            main.TriangleInfoToolStripMenuItem.PerformClick()
-            Assert.True(Forms.Info.Visible)
-            Assert.Contains("There is no triangle", Forms.Info.TextBox1.Text)
-            Assert.DoesNotContain("Sides:", Forms.Info.TextBox1.Text)
+        ' Before any triangle, Information says there is none.
+        Forms.Info.Hide()
+        main.TriangleInfoToolStripMenuItem.PerformClick()
+        Assert.True(Forms.Info.Visible)
+        Assert.Contains("There is no triangle", Forms.Info.TextBox1.Text)
+        Assert.DoesNotContain("Sides:", Forms.Info.TextBox1.Text)
 
-            Assert.Equal({"Settings"}, settingsOk(main, "3", "4", "5"))
-            pump(300)
-            Assert.True(main.Enabled)
-            Assert.Equal(1.0, Forms.Settings.trekantData(0, 0))
-            Assert.Equal(90.0, Forms.Settings.trekantData(6, 0), 9)
-            Assert.Equal(6.0, main.area, 9)
-            Assert.InRange(ink(main.PictureBox1.Image), 500, 100000)
+        Assert.Equal({"Settings"}, settingsOk(main, "3", "4", "5"))
+        pump(300)
+        Assert.True(main.Enabled)
+        Assert.Equal(1.0, Forms.Settings.trekantData(0, 0))
+        Assert.Equal(90.0, Forms.Settings.trekantData(6, 0), 9)
+        Assert.Equal(6.0, main.area, 9)
+        Assert.InRange(ink(main.PictureBox1.Image), 500, 100000)
 
-            main.TriangleInfoToolStripMenuItem.PerformClick()
-            Assert.Contains("c = 5", Forms.Info.TextBox1.Text)
-            Assert.Contains("Area:          6", Forms.Info.TextBox1.Text)
-            Assert.DoesNotContain("Triangle 2:", Forms.Info.TextBox1.Text)
-        Finally
-            main.Close()
-        End Try
+        main.TriangleInfoToolStripMenuItem.PerformClick()
+        Assert.Contains("c = 5", Forms.Info.TextBox1.Text)
+        Assert.Contains("Area:          6", Forms.Info.TextBox1.Text)
+        Assert.DoesNotContain("Triangle 2:", Forms.Info.TextBox1.Text)
     End Sub
 
     <Fact>
     Public Sub TwoTrianglesAreToldDrawnAndBothReported()
         Dim main As Geometry_Drawer.Main = Forms.Main
         main.Show()
-        Try
-            Assert.Equal(2, settingsOk(main, "3", "4", "", "30").Count)
-            Assert.Equal(2.0, Forms.Settings.trekantData(0, 0))
-            Assert.True(main.area2 > 0 And main.area > main.area2)
+        Assert.Equal(2, settingsOk(main, "3", "4", "", "30").Count)
+        Assert.Equal(2.0, Forms.Settings.trekantData(0, 0))
+        Assert.True(main.area2 > 0 And main.area > main.area2)
 
-            main.TriangleInfoToolStripMenuItem.PerformClick()
-            Assert.Contains("There's two possible triangles.", Forms.Info.TextBox1.Text)
-            Assert.Contains("Triangle 2:", Forms.Info.TextBox1.Text)
-        Finally
-            main.Close()
-        End Try
+        main.TriangleInfoToolStripMenuItem.PerformClick()
+        Assert.Contains("There's two possible triangles.", Forms.Info.TextBox1.Text)
+        Assert.Contains("Triangle 2:", Forms.Info.TextBox1.Text)
     End Sub
 
     <Fact>
     Public Sub NoTriangleIsToldAndCancelKeepsTheDrawing()
-        Dim main As Geometry_Drawer.Main = Forms.Main
-        main.Show()
-        Try
-            settingsOk(main, "3", "4", "5")
-            pump(300)
-            Dim drawn As Integer = ink(main.PictureBox1.Image)
+        Dim main As Geometry_Drawer.Main = drawn()
+        Dim before As Integer = ink(main.PictureBox1.Image)
 
-            Assert.Equal(3, settingsOk(main, "1", "2", "5").Count)
-            Assert.Equal(0.0, Forms.Settings.trekantData(0, 0))
-            Assert.False(Forms.Settings.good)
-            ' Fewer than three values are not solved at all.
-            Assert.Equal(3, settingsOk(main, "1", "2").Count)
-            pump(300)
-            Assert.Equal(6.0, main.area, 9)
-            Assert.Equal(drawn, ink(main.PictureBox1.Image))
-        Finally
-            main.Close()
-        End Try
+        Assert.Equal(3, settingsOk(main, "1", "2", "5").Count)
+        Assert.Equal(0.0, Forms.Settings.trekantData(0, 0))
+        Assert.False(Forms.Settings.good)
+        ' Fewer than three values are not solved at all.
+        Assert.Equal(3, settingsOk(main, "1", "2").Count)
+        pump(300)
+        Assert.Equal(6.0, main.area, 9)
+        Assert.Equal(before, ink(main.PictureBox1.Image))
     End Sub
 
     ''' <summary>
@@ -113,7 +99,6 @@ Public Class SettingsTests
             Assert.InRange(letters.Max(Function(i) i Mod drawing.Width), 50, 80)
         Finally
             raise(settings.Button2, "OnClick", EventArgs.Empty)
-            main.Close()
         End Try
     End Sub
 
