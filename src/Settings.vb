@@ -92,8 +92,7 @@ Public Class Settings
     End Sub
 
     ''' <summary>
-    ''' True when at least three of the six fields hold text. The text is not checked for being a
-    ''' number.
+    ''' True when at least three of the six fields hold text and every filled field holds a number.
     ''' </summary>
     Public ReadOnly Property ready() As Boolean
         Get
@@ -107,6 +106,7 @@ Public Class Settings
             d(6) = ca
             For i = 1 To 6
                 If Not d(i).text = "" Then c = c + 1
+                If Not d(i).text = "" And Not IsNumeric(d(i).text) Then Return False
             Next
             If c > 2 Then
                 Return True
@@ -118,7 +118,7 @@ Public Class Settings
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' An empty field becomes 0, and 0 means "unknown" to the calculation. CDbl uses the
-        ' current culture and throws on text that is not numeric.
+        ' current culture; ready is False when a field's text is not numeric.
         If ready = True Then
             If sa.Text = "" Then
                 asi = 0
@@ -485,20 +485,22 @@ Public Class Settings
     End Property
 
     Private Sub ct_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ct.Click
-        ' The dialog result is not checked, so whatever ColorDialog1.Color holds afterwards is
-        ' applied.
-        ColorDialog1.ShowDialog()
-        ct.BackColor = ColorDialog1.Color
+        ' Cancel keeps the colour: the dialog's own colour may be an older pick or its default.
+        If ColorDialog1.ShowDialog() = DialogResult.OK Then
+            ct.BackColor = ColorDialog1.Color
+        End If
     End Sub
 
     Private Sub cf_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cf.Click
-        ColorDialog2.ShowDialog()
-        cf.BackColor = ColorDialog2.Color
+        If ColorDialog2.ShowDialog() = DialogResult.OK Then
+            cf.BackColor = ColorDialog2.Color
+        End If
     End Sub
 
     Private Sub cb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cb.Click
-        ColorDialog3.ShowDialog()
-        cb.BackColor = ColorDialog3.Color
+        If ColorDialog3.ShowDialog() = DialogResult.OK Then
+            cb.BackColor = ColorDialog3.Color
+        End If
     End Sub
 
 

@@ -77,13 +77,17 @@ Friend Module Dialogs
 
     ''' <summary>
     ''' Opens Triangle > Settings, types the values and presses Ok; a message is closed, and
-    ''' Settings, if still open, is cancelled. Returns the windows' titles.
+    ''' Settings, if still open, is cancelled, or closed when Ok throws. Returns the windows' titles.
     ''' </summary>
     Friend Function settingsOk(ByVal main As Geometry_Drawer.Main, ByVal ParamArray values() As String) As List(Of String)
         Return answering(Sub() main.OptionsToolStripMenuItem.PerformClick(),
                          Sub(f)
                              type(values)
-                             Forms.Settings.Button1.PerformClick()
+                             Try
+                                 Forms.Settings.Button1.PerformClick()
+                             Catch
+                                 f.Close()
+                             End Try
                          End Sub,
                          Sub(f) f.Close(),
                          Sub(f) Forms.Settings.Button3.PerformClick())

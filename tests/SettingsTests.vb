@@ -51,8 +51,10 @@ Public Class SettingsTests
         Assert.Equal(3, settingsOk(main, "1", "2", "5").Count)
         Assert.Equal(0.0, Forms.Settings.trekantData(0, 0))
         Assert.False(Forms.Settings.good)
-        ' Fewer than three values are not solved at all.
+        ' Fewer than three values, or text that is not a number, are not solved at all.
         Assert.Equal(3, settingsOk(main, "1", "2").Count)
+        Assert.Equal(3, settingsOk(main, "x", "4", "5").Count)
+        Assert.False(Forms.Settings.good)
         pump(300)
         Assert.Equal(6.0, main.area, 9)
         Assert.Equal(before, ink(main.PictureBox1.Image))
