@@ -30,18 +30,18 @@ Partial Class Main
         Me.toolStripSeparator = New System.Windows.Forms.ToolStripSeparator
         Me.ExitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToClipboardToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripSeparator3 = New System.Windows.Forms.ToolStripSeparator
         Me.TriangleInfoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.OptionsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.EditToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.TurnRightToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.CopyToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.TurnLeftToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator
         Me.WidthToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.ToolStripMenuItem3 = New System.Windows.Forms.ToolStripMenuItem
-        Me.ToolStripMenuItem4 = New System.Windows.Forms.ToolStripMenuItem
-        Me.ToolStripMenuItem5 = New System.Windows.Forms.ToolStripMenuItem
+        Me.Width1ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.Width2ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.Width3ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.BoldTextToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.OnToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.OffToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
@@ -104,19 +104,19 @@ Partial Class Main
         '
         'ToolsToolStripMenuItem
         '
-        Me.ToolsToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem1, Me.ToolStripSeparator3, Me.TriangleInfoToolStripMenuItem, Me.OptionsToolStripMenuItem})
+        Me.ToolsToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToClipboardToolStripMenuItem, Me.ToolStripSeparator3, Me.TriangleInfoToolStripMenuItem, Me.OptionsToolStripMenuItem})
         Me.ToolsToolStripMenuItem.Name = "ToolsToolStripMenuItem"
         Me.ToolsToolStripMenuItem.Size = New System.Drawing.Size(57, 20)
         Me.ToolsToolStripMenuItem.Text = "&Triangle"
         '
-        'ToolStripMenuItem1
+        'ToClipboardToolStripMenuItem
         '
-        Me.ToolStripMenuItem1.Image = CType(resources.GetObject("ToolStripMenuItem1.Image"), System.Drawing.Image)
-        Me.ToolStripMenuItem1.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
-        Me.ToolStripMenuItem1.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.C), System.Windows.Forms.Keys)
-        Me.ToolStripMenuItem1.Size = New System.Drawing.Size(182, 22)
-        Me.ToolStripMenuItem1.Text = "To &Cipboard"
+        Me.ToClipboardToolStripMenuItem.Image = CType(resources.GetObject("ToClipboardToolStripMenuItem.Image"), System.Drawing.Image)
+        Me.ToClipboardToolStripMenuItem.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToClipboardToolStripMenuItem.Name = "ToClipboardToolStripMenuItem"
+        Me.ToClipboardToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.C), System.Windows.Forms.Keys)
+        Me.ToClipboardToolStripMenuItem.Size = New System.Drawing.Size(182, 22)
+        Me.ToClipboardToolStripMenuItem.Text = "To &Cipboard"
         '
         'ToolStripSeparator3
         '
@@ -139,7 +139,7 @@ Partial Class Main
         '
         'EditToolStripMenuItem
         '
-        Me.EditToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.TurnRightToolStripMenuItem, Me.CopyToolStripMenuItem, Me.ToolStripSeparator1, Me.WidthToolStripMenuItem, Me.BoldTextToolStripMenuItem, Me.ReverseToolStripMenuItem})
+        Me.EditToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.TurnRightToolStripMenuItem, Me.TurnLeftToolStripMenuItem, Me.ToolStripSeparator1, Me.WidthToolStripMenuItem, Me.BoldTextToolStripMenuItem, Me.ReverseToolStripMenuItem})
         Me.EditToolStripMenuItem.Name = "EditToolStripMenuItem"
         Me.EditToolStripMenuItem.Size = New System.Drawing.Size(37, 20)
         Me.EditToolStripMenuItem.Text = "&Edit"
@@ -151,14 +151,14 @@ Partial Class Main
         Me.TurnRightToolStripMenuItem.Size = New System.Drawing.Size(152, 22)
         Me.TurnRightToolStripMenuItem.Text = "Turn &Right"
         '
-        'CopyToolStripMenuItem
+        'TurnLeftToolStripMenuItem
         '
-        Me.CopyToolStripMenuItem.Image = CType(resources.GetObject("CopyToolStripMenuItem.Image"), System.Drawing.Image)
-        Me.CopyToolStripMenuItem.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.CopyToolStripMenuItem.Name = "CopyToolStripMenuItem"
-        Me.CopyToolStripMenuItem.ShowShortcutKeys = False
-        Me.CopyToolStripMenuItem.Size = New System.Drawing.Size(152, 22)
-        Me.CopyToolStripMenuItem.Text = "Turn &Left"
+        Me.TurnLeftToolStripMenuItem.Image = CType(resources.GetObject("TurnLeftToolStripMenuItem.Image"), System.Drawing.Image)
+        Me.TurnLeftToolStripMenuItem.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.TurnLeftToolStripMenuItem.Name = "TurnLeftToolStripMenuItem"
+        Me.TurnLeftToolStripMenuItem.ShowShortcutKeys = False
+        Me.TurnLeftToolStripMenuItem.Size = New System.Drawing.Size(152, 22)
+        Me.TurnLeftToolStripMenuItem.Text = "Turn &Left"
         '
         'ToolStripSeparator1
         '
@@ -167,30 +167,30 @@ Partial Class Main
         '
         'WidthToolStripMenuItem
         '
-        Me.WidthToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem3, Me.ToolStripMenuItem4, Me.ToolStripMenuItem5})
+        Me.WidthToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Width1ToolStripMenuItem, Me.Width2ToolStripMenuItem, Me.Width3ToolStripMenuItem})
         Me.WidthToolStripMenuItem.Name = "WidthToolStripMenuItem"
         Me.WidthToolStripMenuItem.Size = New System.Drawing.Size(152, 22)
         Me.WidthToolStripMenuItem.Text = "&Width"
         '
-        'ToolStripMenuItem3
+        'Width1ToolStripMenuItem
         '
-        Me.ToolStripMenuItem3.Name = "ToolStripMenuItem3"
-        Me.ToolStripMenuItem3.Size = New System.Drawing.Size(91, 22)
-        Me.ToolStripMenuItem3.Text = "1"
+        Me.Width1ToolStripMenuItem.Name = "Width1ToolStripMenuItem"
+        Me.Width1ToolStripMenuItem.Size = New System.Drawing.Size(91, 22)
+        Me.Width1ToolStripMenuItem.Text = "1"
         '
-        'ToolStripMenuItem4
+        'Width2ToolStripMenuItem
         '
-        Me.ToolStripMenuItem4.Checked = True
-        Me.ToolStripMenuItem4.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.ToolStripMenuItem4.Name = "ToolStripMenuItem4"
-        Me.ToolStripMenuItem4.Size = New System.Drawing.Size(91, 22)
-        Me.ToolStripMenuItem4.Text = "2"
+        Me.Width2ToolStripMenuItem.Checked = True
+        Me.Width2ToolStripMenuItem.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.Width2ToolStripMenuItem.Name = "Width2ToolStripMenuItem"
+        Me.Width2ToolStripMenuItem.Size = New System.Drawing.Size(91, 22)
+        Me.Width2ToolStripMenuItem.Text = "2"
         '
-        'ToolStripMenuItem5
+        'Width3ToolStripMenuItem
         '
-        Me.ToolStripMenuItem5.Name = "ToolStripMenuItem5"
-        Me.ToolStripMenuItem5.Size = New System.Drawing.Size(91, 22)
-        Me.ToolStripMenuItem5.Text = "3"
+        Me.Width3ToolStripMenuItem.Name = "Width3ToolStripMenuItem"
+        Me.Width3ToolStripMenuItem.Size = New System.Drawing.Size(91, 22)
+        Me.Width3ToolStripMenuItem.Text = "3"
         '
         'BoldTextToolStripMenuItem
         '
@@ -289,7 +289,7 @@ Partial Class Main
     Friend WithEvents SaveToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents EditToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents CopyToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TurnLeftToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents OptionsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents HelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
@@ -298,15 +298,15 @@ Partial Class Main
     Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
     Friend WithEvents TriangleInfoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToClipboardToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents TurnRightToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
     Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents WidthToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripMenuItem5 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Width1ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Width2ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Width3ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents BoldTextToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents OnToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents OffToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

@@ -22,13 +22,13 @@ Public Class EditTests
         Dim main As Geometry_Drawer.Main = drawn()
         Dim first() As Integer = pixels(main.PictureBox1.Image)
         Assert.NotEqual(first, after(main, main.TurnRightToolStripMenuItem))
-        Assert.Equal(first, after(main, main.CopyToolStripMenuItem))
+        Assert.Equal(first, after(main, main.TurnLeftToolStripMenuItem))
     End Sub
 
     <Fact>
     Public Sub WidthsOneTwoThreeDrawWiderLines()
         Dim main As Geometry_Drawer.Main = drawn()
-        Dim inks() As Integer = {main.ToolStripMenuItem3, main.ToolStripMenuItem4, main.ToolStripMenuItem5}.Select(Function(width) inked(after(main, width))).ToArray()
+        Dim inks() As Integer = {main.Width1ToolStripMenuItem, main.Width2ToolStripMenuItem, main.Width3ToolStripMenuItem}.Select(Function(width) inked(after(main, width))).ToArray()
         Assert.True(inks(0) < inks(1) And inks(1) < inks(2))
     End Sub
 

@@ -54,7 +54,7 @@ Public Class MainTests
     Public Sub ToClipboardPutsTheDrawingOnTheClipboard()
         Dim main As Geometry_Drawer.Main = drawn()
         Clipboard.SetText("old")
-        main.ToolStripMenuItem1.PerformClick()
+        main.ToClipboardToolStripMenuItem.PerformClick()
         Assert.True(Clipboard.ContainsImage())
         Assert.False(Clipboard.ContainsText())
 
