@@ -39,7 +39,7 @@ Partial Class Info
         Me.TextBox1.TabIndex = 0
         Me.TextBox1.Text = "Triangle info:" & vbCrLf & vbCrLf & "There is no triangle"
         '
-        'Dialog1
+        'Info
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
@@ -48,7 +48,7 @@ Partial Class Info
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
         Me.MaximizeBox = False
         Me.MinimizeBox = False
-        Me.Name = "Dialog1"
+        Me.Name = "Info"
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.Text = "Triangle Info"

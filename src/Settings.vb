@@ -43,11 +43,11 @@ Public Class Settings
         stopInput()
     End Sub
 
-    Private Sub ab_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ba.KeyUp
+    Private Sub ba_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ba.KeyUp
         stopInput()
     End Sub
 
-    Private Sub ac_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ca.KeyUp
+    Private Sub ca_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ca.KeyUp
         stopInput()
     End Sub
 
@@ -504,7 +504,7 @@ Public Class Settings
     End Sub
 
 
-    Private Sub Button3_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         ' Cancel clears good, so the caller ignores the dialog's values.
         good = False
         Me.DialogResult = DialogResult.Cancel
