@@ -80,7 +80,7 @@ Namespace Global.triCalc
         ''' <summary>
         ''' The area from an angle and the two sides that enclose it: ½·side1·side2·sin(angle).
         ''' </summary>
-        Public Function get_calcArea(ByVal angle As Double, ByVal side1 As Double, ByVal side2 As Double) As Double
+        Public Function calcArea(ByVal angle As Double, ByVal side1 As Double, ByVal side2 As Double) As Double
             Return side1 * side2 * Sin(angle) / 2
         End Function
 

@@ -64,6 +64,6 @@ Public Class TriCalcTests
 
     <Fact>
     Public Sub AreaOfTheRightTriangle()
-        Assert.Equal(6.0, get_calcArea(90, 3, 4), 9)
+        Assert.Equal(6.0, calcArea(90, 3, 4), 9)
     End Sub
 End Class
