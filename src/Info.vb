@@ -6,22 +6,22 @@ Public Class Info
 
     Public Sub createReport()
 
-        Dim string1 As String = "Triangle info:" & vbNewLine
+        Dim report As String = "Triangle info:" & vbNewLine
 
 
         If Settings.trekantData(0, 0) = 2 Then
-            string1 &= "There's two possible triangles." & vbNewLine & vbNewLine & _
+            report &= "There's two possible triangles." & vbNewLine & vbNewLine & _
                         "Triangle 1:" & vbNewLine
         End If
 
 
-        string1 &= "Sides:     a = " & Settings.trekantData(1, 0) & vbNewLine
-        string1 &= "           b = " & Settings.trekantData(2, 0) & vbNewLine
-        string1 &= "           c = " & Settings.trekantData(3, 0) & vbNewLine
-        string1 &= "Angles:    A = " & Settings.trekantData(4, 0) & vbNewLine
-        string1 &= "           B = " & Settings.trekantData(5, 0) & vbNewLine
-        string1 &= "           C = " & Settings.trekantData(6, 0) & vbNewLine
-        string1 &= "Area:          " & Main.area
+        report &= "Sides:     a = " & Settings.trekantData(1, 0) & vbNewLine
+        report &= "           b = " & Settings.trekantData(2, 0) & vbNewLine
+        report &= "           c = " & Settings.trekantData(3, 0) & vbNewLine
+        report &= "Angles:    A = " & Settings.trekantData(4, 0) & vbNewLine
+        report &= "           B = " & Settings.trekantData(5, 0) & vbNewLine
+        report &= "           C = " & Settings.trekantData(6, 0) & vbNewLine
+        report &= "Area:          " & Main.area
 
 
         ' Column 1 of Settings.trekantData is read only when entry (0, 0) is 2. Rows 1-3 hold
@@ -29,18 +29,18 @@ Public Class Info
         If Settings.trekantData(0, 0) = 2 Then
             ' The area line above ends without a newline, so two are added here to leave one blank
             ' line between the triangles.
-            string1 &= vbNewLine & vbNewLine & _
+            report &= vbNewLine & vbNewLine & _
                         "Triangle 2:" & vbNewLine
-            string1 &= "Sides:     a = " & Settings.trekantData(1, 1) & vbNewLine
-            string1 &= "           b = " & Settings.trekantData(2, 1) & vbNewLine
-            string1 &= "           c = " & Settings.trekantData(3, 1) & vbNewLine
-            string1 &= "Angles:    A = " & Settings.trekantData(4, 1) & vbNewLine
-            string1 &= "           B = " & Settings.trekantData(5, 1) & vbNewLine
-            string1 &= "           C = " & Settings.trekantData(6, 1) & vbNewLine
-            string1 &= "Area:          " & Main.area2
+            report &= "Sides:     a = " & Settings.trekantData(1, 1) & vbNewLine
+            report &= "           b = " & Settings.trekantData(2, 1) & vbNewLine
+            report &= "           c = " & Settings.trekantData(3, 1) & vbNewLine
+            report &= "Angles:    A = " & Settings.trekantData(4, 1) & vbNewLine
+            report &= "           B = " & Settings.trekantData(5, 1) & vbNewLine
+            report &= "           C = " & Settings.trekantData(6, 1) & vbNewLine
+            report &= "Area:          " & Main.area2
         End If
 
-        Me.TextBox1.Text = string1
+        Me.TextBox1.Text = report
 
     End Sub
     ''' <summary>
@@ -48,10 +48,10 @@ Public Class Info
     ''' window.
     ''' </summary>
     Public Sub resetReport()
-        Dim string1 As String = "Triangle info:" & vbNewLine
-        string1 &= vbNewLine & "There is no triangle"
+        Dim report As String = "Triangle info:" & vbNewLine
+        report &= vbNewLine & "There is no triangle"
 
-        Me.TextBox1.Text = string1
+        Me.TextBox1.Text = report
     End Sub
 
 
