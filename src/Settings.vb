@@ -1,4 +1,4 @@
-Imports System.math
+Imports System.Math
 Imports triCalc.triCalc
 
 
@@ -428,8 +428,7 @@ Public Class Settings
     ''' </summary>
     Default Public ReadOnly Property sinSi(ByVal b As Double, ByVal va As Double, ByVal vb As Double) As Double
         Get
-            Dim a As Double = b * Sin(deToRa(va)) / Sin(deToRa(vb))
-            Return a
+            Return b * Sin(deToRa(va)) / Sin(deToRa(vb))
         End Get
     End Property
 
@@ -437,8 +436,7 @@ Public Class Settings
         Get
             ' Math.Asin only returns 0 to 90 degrees, so an obtuse angle is never produced. A
             ' ratio above 1 gives NaN.
-            Dim v As Double = raToDe(Math.Asin(a * Sin(deToRa(bv)) / b))
-            Return v
+            Return raToDe(Math.Asin(a * Sin(deToRa(bv)) / b))
         End Get
     End Property
 
@@ -454,8 +452,7 @@ Public Class Settings
     ''' </summary>
     Public ReadOnly Property cosAn(ByVal a As Double, ByVal b As Double, ByVal c As Double) As Double
         Get
-            Dim T As Double = raToDe(Math.Acos(((b ^ 2) + (c ^ 2) - (a ^ 2)) / (2 * b * c)))
-            Return T
+            Return raToDe(Math.Acos(((b ^ 2) + (c ^ 2) - (a ^ 2)) / (2 * b * c)))
         End Get
     End Property
 
@@ -464,8 +461,7 @@ Public Class Settings
     ''' </summary>
     Public ReadOnly Property cosSi(ByVal b As Double, ByVal c As Double, ByVal av As Double) As Double
         Get
-            Dim T As Double = Math.Sqrt((b ^ 2) + (c ^ 2) - (2 * b * c * Cos(deToRa(av))))
-            Return T
+            Return Math.Sqrt((b ^ 2) + (c ^ 2) - (2 * b * c * Cos(deToRa(av))))
         End Get
     End Property
 
